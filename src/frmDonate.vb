@@ -1,0 +1,8 @@
+Public Class frmDonate
+
+    Private Sub btnWebsite_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnWebsite.Click
+        ' Mono's shell start of a URL fails on Linux, so there xdg-open opens it.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", My.Settings.Website) Else Process.Start(My.Settings.Website)
+    End Sub
+
+End Class
