@@ -8,8 +8,7 @@ Public Class frmAboutWithDonations
     End Sub
 
     Private Sub lnkWebsite_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkWebsite.LinkClicked
-        ' Mono's shell start of a URL fails on Linux, so there xdg-open opens it.
-        If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", My.Settings.Website) Else Process.Start(My.Settings.Website)
+        frmDonate.OpenWebsite()
     End Sub
 
     Private Sub btnDonate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDonate.Click
