@@ -121,7 +121,7 @@ Module modBandTextEditor
             dtBottom = dt.Clone
 
             'Store the bottom band edges in a separate table
-            dvInsert.RowFilter = "Low < " & f0
+            dvInsert.RowFilter = "Low < " & Str(f0)
             If dvInsert.Count > 0 Then
                 For iCtr = 0 To dvInsert.Count - 1
                     dtBottom.ImportRow(dvInsert.Item(iCtr).Row)
@@ -131,7 +131,7 @@ Module modBandTextEditor
             dtTop = dt.Clone
 
             'Store the top band edges in a separate table
-            dvInsert.RowFilter = "High > " & f1
+            dvInsert.RowFilter = "High > " & Str(f1)
             If dvInsert.Count > 0 Then
                 For iCtr = 0 To dvInsert.Count - 1
                     dtTop.ImportRow(dvInsert.Item(iCtr).Row)
@@ -140,7 +140,7 @@ Module modBandTextEditor
 
             'Check the bottom band edge to see if the existing frequencies
             'overlap the new band.  Adjust them for the new band.
-            If dtBottom.Rows(dtBottom.Rows.Count - 1).Item("High") >= f0 Then
+            If dtBottom.Rows.Count > 0 AndAlso dtBottom.Rows(dtBottom.Rows.Count - 1).Item("High") >= f0 Then
                 ' The 0.000001 gap keeps adjacent bands from sharing an edge. Inserting 7.0 to 7.1
                 ' into a 6.9 to 7.3 band gives 6.9 to 6.999999, then 7.0 to 7.1, then 7.100001 to
                 ' 7.3.
@@ -150,7 +150,7 @@ Module modBandTextEditor
 
             'Check the top band edge to see if the existing frequencies
             'overlap the new band.  Adjust them for the new band.
-            If dtTop.Rows(0).Item("Low") <= f1 Then
+            If dtTop.Rows.Count > 0 AndAlso dtTop.Rows(0).Item("Low") <= f1 Then
                 dtTop.Rows(0).Item("Low") = f1 + 0.000001
                 dtTop.AcceptChanges()
             End If
@@ -192,7 +192,7 @@ Module modBandTextEditor
         Try
 
             'Check for deletion from a "middle" row, i.e., not a band-edge row
-            boolTrue = dt.Rows(RowNr - 1).Item("Name") = dt.Rows(RowNr + 1).Item("Name")
+            boolTrue = RowNr > 0 AndAlso RowNr < dt.Rows.Count - 1 AndAlso dt.Rows(RowNr - 1).Item("Name") = dt.Rows(RowNr + 1).Item("Name")
 
             If boolTrue Then
                 dt.Rows(RowNr - 1).Item("High") = dt.Rows(RowNr + 1).Item("High")
@@ -202,12 +202,12 @@ Module modBandTextEditor
             Else
 
                 'Check the upper edge
-                boolTrue = dt.Rows(RowNr - 1).Item("High") = (dt.Rows(RowNr).Item("Low") - 0.000001)
+                boolTrue = RowNr > 0 AndAlso dt.Rows(RowNr - 1).Item("High") = (dt.Rows(RowNr).Item("Low") - 0.000001)
                 If boolTrue Then
                     dt.Rows(RowNr - 1).Item("High") = dt.Rows(RowNr).Item("High")
                 Else
                     'Check the lower edge
-                    boolTrue = dt.Rows(RowNr + 1).Item("Low") = (dt.Rows(RowNr).Item("High") + 0.000001)
+                    boolTrue = RowNr < dt.Rows.Count - 1 AndAlso dt.Rows(RowNr + 1).Item("Low") = (dt.Rows(RowNr).Item("High") + 0.000001)
                     If boolTrue Then
                         dt.Rows(RowNr + 1).Item("Low") = dt.Rows(RowNr).Item("Low")
                     End If
@@ -231,7 +231,7 @@ Module modBandTextEditor
         Dim strToken As String = strPoint
 
         ' Accepts both "10,20" and the Point.ToString form "{X=10,Y=20}", which both reduce to
-        ' "10,20". A string without a comma makes the index arrStr(1) fail.
+        ' "10,20". A string without a comma, such as the getter's error text, leaves Y at 0.
         strToken = Replace(strToken, "(", "", , , CompareMethod.Text)
         strToken = Replace(strToken, ")", "", , , CompareMethod.Text)
         strToken = Replace(strToken, "{", "", , , CompareMethod.Text)
@@ -243,7 +243,7 @@ Module modBandTextEditor
         arrStr = Split(strToken, ",", , CompareMethod.Text)
 
         StringToPoint.X = CType(Val(arrStr(0)), Integer)
-        StringToPoint.Y = CType(Val(arrStr(1)), Integer)
+        If UBound(arrStr) > 0 Then StringToPoint.Y = CType(Val(arrStr(1)), Integer)
     End Function
 
 End Module

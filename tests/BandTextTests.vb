@@ -55,7 +55,8 @@ Public Class BandTextTests
         Assert.AreEqual("20M", strValue)
     End Sub
 
-    <Test>
+    ' Under a culture with a decimal comma, as the row filter must not depend on it.
+    <Test, SetCulture("de-DE")>
     Public Sub InsertSplitsTheBandItFallsIn()
         Dim dt As DataTable = ReadDatabase().Tables("BandText")
         Dim ErrMsg As String = ""
@@ -102,18 +103,22 @@ Public Class BandTextTests
     End Sub
 
     <Test>
-    Public Sub InsertBelowTheLowestBandAndDeleteOfTheFirstFail()
+    Public Sub InsertAndDeleteWorkAtBothEndsOfTheTable()
         Dim dt As DataTable = ReadDatabase().Tables("BandText")
         Dim ErrMsg As String = ""
 
-        Assert.IsFalse(InsertRow(1.0, 1.5, "160M", True, dt, ErrMsg))
-        Assert.IsNotEmpty(ErrMsg)
-        Assert.AreEqual(6, dt.Rows.Count)
+        Assert.IsTrue(InsertRow(6.0, 6.2, "49M Broadcast", False, dt, ErrMsg), ErrMsg)
+        Assert.IsTrue(InsertRow(14.0, 14.35, "20M Amateur", True, dt, ErrMsg), ErrMsg)
+        Assert.AreEqual(8, dt.Rows.Count)
+        AssertBand(dt.Rows(0), 6.0, 6.2, "49M Broadcast")
+        AssertBand(dt.Rows(6), 10.150001, 13.999999, "General")
+        AssertBand(dt.Rows(7), 14.0, 14.35, "20M Amateur")
 
-        ErrMsg = ""
-        Assert.IsFalse(DeleteRow(0, dt, ErrMsg))
-        Assert.IsNotEmpty(ErrMsg)
+        Assert.IsTrue(DeleteRow(0, dt, ErrMsg), ErrMsg)
+        Assert.IsTrue(DeleteRow(6, dt, ErrMsg), ErrMsg)
         Assert.AreEqual(6, dt.Rows.Count)
+        AssertBand(dt.Rows(0), 6.5, 6.899999, "Broadcast")
+        AssertBand(dt.Rows(5), 10.150001, 14.35, "General")
     End Sub
 
 End Class
