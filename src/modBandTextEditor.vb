@@ -187,14 +187,14 @@ Module modBandTextEditor
     Public Function DeleteRow(ByVal RowNr As Integer, _
                               ByRef dt As DataTable, _
                               Optional ByRef ErrMsg As String = "") As Boolean
-        Dim boolTrue As Boolean
+        Dim boolJoin As Boolean
 
         Try
 
             'Check for deletion from a "middle" row, i.e., not a band-edge row
-            boolTrue = RowNr > 0 AndAlso RowNr < dt.Rows.Count - 1 AndAlso dt.Rows(RowNr - 1).Item("Name") = dt.Rows(RowNr + 1).Item("Name")
+            boolJoin = RowNr > 0 AndAlso RowNr < dt.Rows.Count - 1 AndAlso dt.Rows(RowNr - 1).Item("Name") = dt.Rows(RowNr + 1).Item("Name")
 
-            If boolTrue Then
+            If boolJoin Then
                 dt.Rows(RowNr - 1).Item("High") = dt.Rows(RowNr + 1).Item("High")
                 ' The later row is removed first so that RowNr still points at the row being
                 ' deleted.
@@ -202,13 +202,13 @@ Module modBandTextEditor
             Else
 
                 'Check the upper edge
-                boolTrue = RowNr > 0 AndAlso dt.Rows(RowNr - 1).Item("High") = (dt.Rows(RowNr).Item("Low") - 0.000001)
-                If boolTrue Then
+                boolJoin = RowNr > 0 AndAlso dt.Rows(RowNr - 1).Item("High") = (dt.Rows(RowNr).Item("Low") - 0.000001)
+                If boolJoin Then
                     dt.Rows(RowNr - 1).Item("High") = dt.Rows(RowNr).Item("High")
                 Else
                     'Check the lower edge
-                    boolTrue = RowNr < dt.Rows.Count - 1 AndAlso dt.Rows(RowNr + 1).Item("Low") = (dt.Rows(RowNr).Item("High") + 0.000001)
-                    If boolTrue Then
+                    boolJoin = RowNr < dt.Rows.Count - 1 AndAlso dt.Rows(RowNr + 1).Item("Low") = (dt.Rows(RowNr).Item("High") + 0.000001)
+                    If boolJoin Then
                         dt.Rows(RowNr + 1).Item("Low") = dt.Rows(RowNr).Item("Low")
                     End If
                 End If
